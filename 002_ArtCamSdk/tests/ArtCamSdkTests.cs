@@ -5,7 +5,7 @@ using Xunit;
 
 namespace ArtCamSdk.Tests
 {
-	public class Class1Tests
+	public class ArtCamSdkTests
 	{
 		// Names come in value order, each after the prefix; values count 0, 1, 2, ... unless given.
 		static void AssertMembers(Type type, string prefix, string names, params int[] values)
